@@ -23,6 +23,11 @@ Partial Public Class Form1
     Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents PictureBox1 As System.Windows.Forms.PictureBox
 
+    Private Const FEATURE_DISABLE_NAVIGATION_SOUNDS As Integer = 21
+    <DllImport("urlmon.dll")> _
+    Private Shared Function CoInternetSetFeatureEnabled(ByVal FeatureEntry As Integer, ByVal dwFlags As Integer, ByVal fEnable As Boolean) As Integer
+    End Function
+
     Private Sub Loading(ByVal sender As Object, ByVal e As System.Windows.Forms.WebBrowserProgressChangedEventArgs)
         ' A failing statement does not stop this handler. It is passed over and the next statement
         ' runs, so a missing favicon or network error never reaches the user.
@@ -50,6 +55,8 @@ Partial Public Class Form1
             Dim respStream As System.IO.Stream
             respStream = resp.GetResponseStream()
             img = Image.FromStream(respStream)
+            ' Closing the response frees its connection for the next request.
+            resp.Close()
             PictureBox4.BackgroundImage = img
             ' The image slot and the tab's ImageIndex both use the selected tab's position, so tab
             ' N shows image N.
@@ -199,7 +206,7 @@ Partial Public Class Form1
             Opacity = Clear
         Next
     End Sub
-    Private Sub Bookmark_click(ByVal sender As System.Windows.Forms.ToolStripItem, ByVal e As System.EventArgs)
+    Private Sub Bookmark_click(ByVal sender As Object, ByVal e As System.EventArgs)
         ' The bookmark's button text is the address navigated to.
         CType(TabControl1.SelectedTab.Controls(0), WebBrowser).Navigate(sender.text)
     End Sub
