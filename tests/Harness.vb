@@ -109,6 +109,11 @@ Public Module Browser
         Return seen
     End Function
 
+    ''' <summary>The message of a message box: Mono's message box draws it rather than holding it in a control.</summary>
+    Public Function MessageText(ByVal box As Form) As String
+        Return CStr(box.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(box))
+    End Function
+
     ''' <summary>The browser control of the selected tab.</summary>
     Public Function Current() As AV6.WebBrowser
         Return CType(Window.TabControl1.SelectedTab.Controls(0), AV6.WebBrowser)

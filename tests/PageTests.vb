@@ -83,12 +83,11 @@ Public Class PageTests
         Dim w As Form1 = Window
         Visit(Page("zoom.html", "Zoom"))
         Dim items As ToolStripMenuItem() = {w.ToolStripMenuItem2, w.ToolStripMenuItem3, w.ToolStripMenuItem4, w.ToolStripMenuItem5, w.ToolStripMenuItem6, w.ToolStripMenuItem7}
-        UI(Sub() w.ToolStripMenuItem4.PerformClick())
-        Assert.Equal(2.0F, UI(Function() CType(Current().Controls(0), RichTextBox).ZoomFactor))
-        Assert.Equal({False, False, True, False, False, False}, UI(Function() items.Select(Function(i) i.Checked).ToArray()))
-        UI(Sub() w.ToolStripMenuItem2.PerformClick())
-        Assert.Equal(0.5F, UI(Function() CType(Current().Controls(0), RichTextBox).ZoomFactor))
-        Assert.Equal({True, False, False, False, False, False}, UI(Function() items.Select(Function(i) i.Checked).ToArray()))
+        For Each pick As (Item As ToolStripMenuItem, Zoom As Single) In {(w.ToolStripMenuItem4, 2.0F), (w.ToolStripMenuItem2, 0.5F)}
+            UI(Sub() pick.Item.PerformClick())
+            Assert.Equal(pick.Zoom, UI(Function() CType(Current().Controls(0), RichTextBox).ZoomFactor))
+            Assert.Equal(items.Select(Function(i) i Is pick.Item), UI(Function() items.Select(Function(i) i.Checked).ToArray()))
+        Next
     End Sub
 
     <Fact>
@@ -149,8 +148,20 @@ Public Class PageTests
     End Sub
 
     <Fact>
-    Public Sub ProjectPageOpensFromTheHelpMenu()
+    Public Sub PropertiesShowTheAddressTitleAndSizeOfThePage()
         Dim w As Form1 = Window
+        Dim address As String = Page("props.html", "Props")
+        Visit(address)
+        Dim expected As String = "Address: " & address & vbNewLine & "Title: Props" & vbNewLine & "Size: " & New FileInfo(Path.Combine(Folder, "props.html")).Length & " bytes"
+        For Each open As Action In {Sub() w.PropetiesToolStripMenuItem.PerformClick(), Sub() w.PageInfoToolStripMenuItem.PerformClick(), Sub() Raise(w.PictureBox4, "OnClick", EventArgs.Empty)}
+            Assert.Equal(expected, Modal(open, Function(box As Form) MessageText(box)))
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub HelpMenuOpensAboutAndTheProjectPage()
+        Dim w As Form1 = Window
+        Assert.IsType(Of dial_about)(Modal(Sub() w.AboutAlmeriaInternetExplorerToolStripMenuItem.PerformClick(), Function(about As Form) about))
         UI(Sub() w.EvraVelSiteToolStripMenuItem1.PerformClick())
         Assert.Equal("http://browser-home.example/a-v6-web-browser.html", UI(Function() Current().Url.AbsoluteUri))
         Assert.Contains("http://browser-home.example/a-v6-web-browser.html", Requests)

@@ -137,4 +137,38 @@ Public Class WindowTests
         UI(Sub() Raise(w.PictureBox3, "OnClick", EventArgs.Empty))
         Assert.Equal(normal, UI(state))
     End Sub
+
+    <Fact>
+    Public Sub TabClickShowsItsPageAndAPressFetchesTheSiteIcon()
+        Dim w As Form1 = Window
+        Visit("http://pages.test/clicked")
+        UI(Sub()
+               w.Text = ""
+               w.ComboBox1.Text = ""
+               Raise(w.TabControl1, "OnMouseClick", New MouseEventArgs(MouseButtons.Left, 1, 20, 10, 0))
+           End Sub)
+        Assert.Equal({"pages.test/clicked  -  A-V6 Web Browser", "http://pages.test/clicked"}, UI(Function() {w.Text, w.ComboBox1.Text}))
+        Dim asked As Integer = Requests.Count
+        UI(Sub() Raise(w.TabControl1, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 20, 10, 0)))
+        Assert.Equal("http://pages.test/favicon.ico", Requests.Last())
+        Assert.Equal(asked + 1, Requests.Count)
+    End Sub
+
+    <Fact>
+    Public Sub HoverSwapsEachButtonToItsHighlightAndBack()
+        Dim w As Form1 = Window
+        Dim r As Type = GetType(AV6.My.Resources.Resources)
+        For Each pair As (Button As Button, Image As String) In {(w.Button1, "MB__back_m"), (w.Button2, "MB__forw_m"), (w.Button3, "MB__loading_m"), (w.Button4, "MB__plus_m"), (w.Button6, "MB__search_m")}
+            UI(Sub() Raise(pair.Button, "OnMouseEnter", EventArgs.Empty))
+            Assert.Same(r.GetProperty(pair.Image & "_h", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic).GetValue(Nothing), UI(Function() pair.Button.BackgroundImage))
+            UI(Sub() Raise(pair.Button, "OnMouseLeave", EventArgs.Empty))
+            Assert.Same(r.GetProperty(pair.Image, Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic).GetValue(Nothing), UI(Function() pair.Button.BackgroundImage))
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub NewWindowReportsAStartThatFails()
+        ' The tests' working folder holds no A-V6.exe, so the start fails and a message says so.
+        Assert.Equal("Eroare**", Modal(Sub() Window.NewWindowToolStripMenuItem.PerformClick(), Function(box As Form) MessageText(box)))
+    End Sub
 End Class
