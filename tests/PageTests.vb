@@ -106,13 +106,18 @@ Public Class PageTests
         UI(Sub() w.PageSourceToolStripMenuItem.PerformClick())
         Assert.Equal(File.ReadAllText(Path.Combine(Folder, "source.html")), UI(Function() AV6.My.MyProject.Forms.Form2.TextBox1.Text))
         ' A control ahead of the browser in the tab breaks the cast, which loadpagesource reports.
+        ' Timer1 casts the same way, so it waits meanwhile.
         Dim blocker As New Label()
         UI(Sub()
+               w.Timer1.Stop()
                w.TabControl1.SelectedTab.Controls.Add(blocker)
                w.TabControl1.SelectedTab.Controls.SetChildIndex(blocker, 0)
            End Sub)
         Assert.Equal("Error", Modal(Sub() w.PageSourceToolStripMenuItem1.PerformClick(), Function(box As Form) box.Text))
-        UI(Sub() w.TabControl1.SelectedTab.Controls.Remove(blocker))
+        UI(Sub()
+               w.TabControl1.SelectedTab.Controls.Remove(blocker)
+               w.Timer1.Start()
+           End Sub)
     End Sub
 
     <Fact>
