@@ -143,7 +143,7 @@ Partial Class Form1
         Me.SuggestedSitesToolStripMenuItem = New ToolStripMenuItem("Search Engine...")
         Me.CookieVieverToolStripMenuItem = New ToolStripMenuItem("Cookie Viewer")
         Me.ThemesToolStripMenuItem = New ToolStripMenuItem("Themes")
-        Me.ToolStripComboBox1 = New ToolStripComboBox() With {.DropDownStyle = ComboBoxStyle.DropDownList}
+        Me.ToolStripComboBox1 = New ToolStripComboBox()
         Me.ToolStripSplitButton4 = New ToolStripDropDownButton("Help")
         Me.EvraVelSiteToolStripMenuItem1 = New ToolStripMenuItem("Project Site")
         Me.CheckForUpdatesToolStripMenuItem2 = New ToolStripMenuItem("Check for Updates")

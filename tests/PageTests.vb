@@ -134,6 +134,14 @@ Public Class PageTests
     End Sub
 
     <Fact>
+    Public Sub PageSetupOpensForThePrinter()
+        ' With no printer, Mono shows an "Error" box saying that none is installed.
+        Dim w As Form1 = Window
+        Visit(Page("print.html", "Print"))
+        Assert.Equal("Page Setup", Modal(Sub() w.PageSetupToolStripMenuItem.PerformClick(), Function(dialog As Form) dialog.Text))
+    End Sub
+
+    <Fact>
     Public Sub CookieViewerListsThePageCookies()
         Dim w As Form1 = Window
         Visit("http://pages.test/cookies")
@@ -170,5 +178,15 @@ Public Class PageTests
         UI(Sub() w.EvraVelSiteToolStripMenuItem1.PerformClick())
         Assert.Equal("http://browser-home.example/a-v6-web-browser.html", UI(Function() Current().Url.AbsoluteUri))
         Assert.Contains("http://browser-home.example/a-v6-web-browser.html", Requests)
+        ' Check for Updates hands the address to the system's browser, which BROWSER names here.
+        Dim handed As String = Path.Combine(Folder, "handed.txt")
+        File.WriteAllText(Path.Combine(Folder, "browser.sh"), "echo ""$1"" > " & handed & ".part && mv " & handed & ".part " & handed)
+        Environment.SetEnvironmentVariable("BROWSER", "sh " & Path.Combine(Folder, "browser.sh"))
+        UI(Sub() w.CheckForUpdatesToolStripMenuItem2.PerformClick())
+        For tries As Integer = 1 To 100
+            If File.Exists(handed) Then Exit For
+            Threading.Thread.Sleep(100)
+        Next
+        Assert.Equal("http://browser-home.example/a-v6-web-browser.html" & vbLf, File.ReadAllText(handed))
     End Sub
 End Class

@@ -89,6 +89,24 @@ Public Class WindowTests
     End Sub
 
     <Fact>
+    Public Sub Dialog10OnAFreshProfileKeepsTheSettingsItDidNotChange()
+        Dim w As Form1 = Window
+        Dim stored As String = Directory.GetFiles(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData), "user.config", SearchOption.AllDirectories).Single()
+        Dim kept As String = File.ReadAllText(stored)
+        File.Delete(stored)
+        Settings.Reload()
+        Try
+            UI(Sub() w.AddRemoveHomepageToolStripMenuItem.PerformClick())
+            UI(Sub() AV6.My.MyProject.Forms.Dialog10.OK_Button.PerformClick())
+            Settings.Reload()
+            Assert.Equal({"selected", "theme2", "theme3", "theme4", "theme5", "theme6"}, {Settings.Theme1, Settings.Theme2, Settings.Theme3, Settings.Theme4, Settings.Theme5, Settings.Theme6})
+        Finally
+            File.WriteAllText(stored, kept)
+            Settings.Reload()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub BookmarkIsPrefilledFromTheAddressThenAddedAndSaved()
         Dim w As Form1 = Window
         Dim kept As String = Page("kept.html", "Kept")

@@ -14,11 +14,13 @@ Namespace My
             End If
         End Sub
 
-        ' Mono saves only the settings that were assigned. Bookmarks and History change in place, so
-        ' they are assigned again before each save, which then stores them as .NET does.
+        ' Mono writes every setting, and one not assigned in this run (Bookmarks and History change
+        ' in place) as empty. Each is assigned its own value before the save, which then stores them
+        ' as .NET does.
         Public Overrides Sub Save()
-            Me("Bookmarks") = Me("Bookmarks")
-            Me("History") = Me("History")
+            For Each setting As Global.System.Configuration.SettingsProperty In Properties
+                Me(setting.Name) = Me(setting.Name)
+            Next
             MyBase.Save()
         End Sub
 
