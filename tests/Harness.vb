@@ -119,6 +119,14 @@ Public Module Browser
         Return CType(Window.TabControl1.SelectedTab.Controls(0), AV6.WebBrowser)
     End Function
 
+    ''' <summary>Waits up to five seconds for something that happens outside the UI's own steps.</summary>
+    Public Sub WaitFor(ByVal done As Func(Of Boolean))
+        For tries As Integer = 1 To 50
+            If done() Then Return
+            Thread.Sleep(100)
+        Next
+    End Sub
+
     Public Sub Visit(ByVal address As String)
         UI(Sub()
                Window.ComboBox1.Text = address

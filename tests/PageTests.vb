@@ -153,10 +153,7 @@ Public Class PageTests
         Dim w As Form1 = Window
         Visit(Path.Combine(Folder, "missing.html"))
         Assert.Equal("", UI(Function() Current().DocumentText))
-        For tries As Integer = 1 To 50
-            If UI(Function() w.ToolStripStatusLabel1.Text).Contains("missing.html") Then Return
-            Threading.Thread.Sleep(100)
-        Next
+        WaitFor(Function() UI(Function() w.ToolStripStatusLabel1.Text).Contains("missing.html"))
         Assert.Contains("missing.html", UI(Function() w.ToolStripStatusLabel1.Text))
     End Sub
 
@@ -183,10 +180,7 @@ Public Class PageTests
         File.WriteAllText(Path.Combine(Folder, "browser.sh"), "echo ""$1"" > " & handed & ".part && mv " & handed & ".part " & handed)
         Environment.SetEnvironmentVariable("BROWSER", "sh " & Path.Combine(Folder, "browser.sh"))
         UI(Sub() w.CheckForUpdatesToolStripMenuItem2.PerformClick())
-        For tries As Integer = 1 To 100
-            If File.Exists(handed) Then Exit For
-            Threading.Thread.Sleep(100)
-        Next
+        WaitFor(Function() File.Exists(handed))
         Assert.Equal("http://browser-home.example/a-v6-web-browser.html" & vbLf, File.ReadAllText(handed))
     End Sub
 End Class
