@@ -121,12 +121,14 @@ Public Class WebBrowser
     End Sub
 
     Public Sub ShowPrintDialog()
+        printout.PrintController = New Printing.StandardPrintController
         Using dialog As New PrintDialog With {.Document = printout, .UseEXDialog = True}
             If dialog.ShowDialog() = DialogResult.OK Then printout.Print()
         End Using
     End Sub
 
     Public Sub ShowPrintPreviewDialog()
+        printout.PrintController = New Printing.StandardPrintController
         Using dialog As New PrintPreviewDialog With {.Document = printout}
             dialog.ShowDialog()
         End Using

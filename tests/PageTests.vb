@@ -142,6 +142,25 @@ Public Class PageTests
     End Sub
 
     <Fact>
+    Public Sub PrintAfterAPreviewSendsThePageToThePrinter()
+        Dim w As Form1 = Window
+        Visit(Page("print.html", "Print"))
+        Modal(Sub() w.PrintPreviewToolStripMenuItem.PerformClick(), Function(preview As PrintPreviewDialog)
+                                                                        preview.PrintPreviewControl.Refresh()
+                                                                        Return True
+                                                                    End Function)
+        Dim completed As Func(Of Integer) = Function() Diagnostics.Process.Start(New ProcessStartInfo("lpstat", "-W completed -o") With {
+            .UseShellExecute = False, .RedirectStandardOutput = True}).StandardOutput.ReadToEnd().Split({vbLf}, StringSplitOptions.RemoveEmptyEntries).Length
+        Dim before As Integer = completed()
+        Modal(Sub() w.PrintToolStripMenuItem.PerformClick(), Function(dialog As Form)
+                                                                 dialog.AcceptButton.PerformClick()
+                                                                 Return True
+                                                             End Function)
+        WaitFor(Function() completed() > before)
+        Assert.Equal(before + 1, completed())
+    End Sub
+
+    <Fact>
     Public Sub CookieViewerListsThePageCookies()
         Dim w As Form1 = Window
         Visit("http://pages.test/cookies")
