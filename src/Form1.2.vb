@@ -197,28 +197,28 @@ Partial Public Class Form1
             If Dialog2.RadioButton1.Checked Then
                 ' Every branch expects the selected tab's first control to be a WebBrowser. If
                 ' there is no selected tab, or that control is something else, the cast throws.
-                CType(TabControl1.SelectedTab.Controls(0), WebBrowser).Navigate("http://www.google.co.in/search?hl=en&q=" & TextBox1.Text & "&btnG=Google+Search&meta=")
+                CType(TabControl1.SelectedTab.Controls(0), WebBrowser).Navigate("http://www.google.co.in/search?hl=en&q=" & Uri.EscapeDataString(TextBox1.Text) & "&btnG=Google+Search&meta=")
                 TextBox1.Text = "Search..."
             ElseIf Dialog2.RadioButton2.Checked Then
-                CType(TabControl1.SelectedTab.Controls(0), WebBrowser).Navigate("http://search.yahoo.com/search?p=" & TextBox1.Text & "&fr=yfp-t-501&toggle=1&cop=mss&ei=UTF-8&fp_ip=IN&vc=")
+                CType(TabControl1.SelectedTab.Controls(0), WebBrowser).Navigate("http://search.yahoo.com/search?p=" & Uri.EscapeDataString(TextBox1.Text) & "&fr=yfp-t-501&toggle=1&cop=mss&ei=UTF-8&fp_ip=IN&vc=")
                 TextBox1.Text = "Search..."
             ElseIf Dialog2.RadioButton3.Checked Then
-                CType(TabControl1.SelectedTab.Controls(0), WebBrowser).Navigate("http://www.bing.com/search?q=" & TextBox1.Text)
+                CType(TabControl1.SelectedTab.Controls(0), WebBrowser).Navigate("http://www.bing.com/search?q=" & Uri.EscapeDataString(TextBox1.Text))
                 TextBox1.Text = "Search..."
             ElseIf Dialog2.RadioButton5.Checked Then
-                CType(TabControl1.SelectedTab.Controls(0), WebBrowser).Navigate("http://www.ask.com/web?q=" & TextBox1.Text)
+                CType(TabControl1.SelectedTab.Controls(0), WebBrowser).Navigate("http://www.ask.com/web?q=" & Uri.EscapeDataString(TextBox1.Text))
                 TextBox1.Text = "Search..."
             ElseIf Dialog2.RadioButton4.Checked Then
-                CType(TabControl1.SelectedTab.Controls(0), WebBrowser).Navigate("http://www.youtube.com/results?search_query=" & TextBox1.Text)
+                CType(TabControl1.SelectedTab.Controls(0), WebBrowser).Navigate("http://www.youtube.com/results?search_query=" & Uri.EscapeDataString(TextBox1.Text))
                 TextBox1.Text = "Search..."
             ElseIf Dialog2.RadioButton6.Checked Then
-                CType(TabControl1.SelectedTab.Controls(0), WebBrowser).Navigate("http://en.wikipedia.org/wiki/" & TextBox1.Text)
+                CType(TabControl1.SelectedTab.Controls(0), WebBrowser).Navigate("http://en.wikipedia.org/wiki/" & Uri.EscapeDataString(TextBox1.Text))
                 TextBox1.Text = "Search..."
             ElseIf Dialog2.RadioButton7.Checked Then
-                CType(TabControl1.SelectedTab.Controls(0), WebBrowser).Navigate("http://download.cnet.com/1770-20_4-0.html?query=" & TextBox1.Text)
+                CType(TabControl1.SelectedTab.Controls(0), WebBrowser).Navigate("http://download.cnet.com/1770-20_4-0.html?query=" & Uri.EscapeDataString(TextBox1.Text))
                 TextBox1.Text = "Search..."
             Else
-                CType(TabControl1.SelectedTab.Controls(0), WebBrowser).Navigate("http://www.google.co.in/search?hl=en&q=" & TextBox1.Text & "&btnG=Google+Search&meta=")
+                CType(TabControl1.SelectedTab.Controls(0), WebBrowser).Navigate("http://www.google.co.in/search?hl=en&q=" & Uri.EscapeDataString(TextBox1.Text) & "&btnG=Google+Search&meta=")
                 TextBox1.Text = "Search..."
             End If
         ElseIf Dialog2.CheckBox1.CheckState = CheckState.Unchecked Then
@@ -364,9 +364,10 @@ Partial Public Class Form1
         End If
 
         Dim rf As Rectangle = TabControl1.GetTabRect(e.Index)
+        ' Side tabs draw in the rotated frame, so their text starts from r there.
+        If TabControl1.Alignment = TabAlignment.Left Or TabControl1.Alignment = TabAlignment.Right Then rf = r
         ' Insets the text 3 px from the left and top, and shrinks it by 12 px in width and 6 px in
-        ' height. Example: 100x24 at (0,0) becomes 88x18 at (3,3). It starts from the unrotated
-        ' tab rectangle.
+        ' height. Example: 100x24 at (0,0) becomes 88x18 at (3,3).
         TextRect = New RectangleF(rf.Left + 3, rf.Y + 3, rf.Width - 12, rf.Height - 6)
 
         Dim strF As New StringFormat
@@ -381,6 +382,9 @@ Partial Public Class Form1
 
         fillBrush.Dispose()
         textBrush.Dispose()
+        nf.Dispose()
+        strF.Dispose()
+        sf.Dispose()
     End Sub
 
     ''' <summary>
@@ -433,7 +437,7 @@ Partial Public Class Form1
         Dim istrenum As System.Collections.Specialized.StringEnumerator = My.Settings.History.GetEnumerator
         While istrenum.MoveNext
             strp = istrenum.Current
-            ComboBox1.Items.Add(strp)
+            ComboBox1.Invoke(Sub() ComboBox1.Items.Add(strp))
         End While
     End Sub
 

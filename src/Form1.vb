@@ -60,7 +60,7 @@ Partial Public Class Form1
             PictureBox4.BackgroundImage = img
             ' The image slot and the tab's ImageIndex both use the selected tab's position, so tab
             ' N shows image N.
-            ImageList1.Images.Item(TabControl1.SelectedIndex) = PictureBox4.Image
+            ImageList1.Images.Item(TabControl1.SelectedIndex) = img
             TabControl1.SelectedTab.ImageIndex = TabControl1.SelectedIndex
         End If
     End Sub

@@ -66,12 +66,13 @@ WebBrowser).ActiveXInstance
             Dim wr As Image
             Dim carg = "http://" & siteUri.Host & "/favicon.ico"
             Dim wrq As WebRequest = WebRequest.Create(carg)
-            Dim rs As HttpWebResponse = wrq.GetResponse()
-            Dim strm As Stream = rs.GetResponseStream()
+            Using rs As HttpWebResponse = wrq.GetResponse()
+                Dim strm As Stream = rs.GetResponseStream()
 
-            ' A response that is not a readable image makes FromStream throw, and nothing here
-            ' catches it.
-            wr = Image.FromStream(strm)
+                ' A response that is not a readable image makes FromStream throw, and nothing here
+                ' catches it.
+                wr = Image.FromStream(strm)
+            End Using
             PictureBox4.Image = wr
         End If
     End Sub
@@ -85,10 +86,11 @@ WebBrowser).ActiveXInstance
             Dim wrq As WebRequest
             Dim str = "http://" & siteUri.Host & "/favicon.ico"
             wrq = WebRequest.Create(str)
-            Dim rs As HttpWebResponse = wrq.GetResponse()
-            Dim strm As Stream = rs.GetResponseStream()
             Dim wr As Image
-            wr = Image.FromStream(strm)
+            Using rs As HttpWebResponse = wrq.GetResponse()
+                Dim strm As Stream = rs.GetResponseStream()
+                wr = Image.FromStream(strm)
+            End Using
             PictureBox4.Image = wr
         End If
     End Sub
@@ -106,16 +108,21 @@ WebBrowser).ActiveXInstance
         ' Tab i and image slot i are paired by position. ImageList1 must already hold an image at
         ' index i, or the assignment below throws.
         While i <> TabControl1.TabCount
-            ' Each tab's first control must be a WebBrowser with a loaded Url, or this line throws
-            ' before the loop reaches later tabs.
-            Dim siteUri As New Uri(DirectCast(TabControl1.TabPages(i).Controls(0), WebBrowser).Url.AbsoluteUri)
-            ' The icon is always requested over http from the site root, whatever scheme the page
-            ' itself uses.
-            Dim carg = "http://" & siteUri.Host & "/favicon.ico"
-            Dim wrq As WebRequest = WebRequest.Create(carg)
-            Dim rs As HttpWebResponse = wrq.GetResponse()
-            Dim strm As Stream = rs.GetResponseStream()
-            Dim wr As Image = Image.FromStream(strm)
+            Dim wr As Image = Nothing
+            ' A tab with no loaded Url or no host, or a site with no readable icon, keeps its old
+            ' icon, and the loop goes on to its title and to later tabs.
+            Try
+                Dim siteUri As New Uri(DirectCast(TabControl1.TabPages(i).Controls(0), WebBrowser).Url.AbsoluteUri)
+                ' The icon is always requested over http from the site root, whatever scheme the
+                ' page itself uses.
+                Dim carg = "http://" & siteUri.Host & "/favicon.ico"
+                Dim wrq As WebRequest = WebRequest.Create(carg)
+                Using rs As HttpWebResponse = wrq.GetResponse()
+                    Dim strm As Stream = rs.GetResponseStream()
+                    wr = Image.FromStream(strm)
+                End Using
+            Catch ex As Exception
+            End Try
 
 
             ' A page with an empty document title gets the caption "Untitled" instead of a blank
@@ -128,8 +135,8 @@ WebBrowser).ActiveXInstance
             End If
 
 
-            ImageList1.Images(i) = wr
-            TabControl1.SelectedTab.ImageKey = i
+            If wr IsNot Nothing Then ImageList1.Images(i) = wr
+            TabControl1.TabPages(i).ImageIndex = i
             i += 1
         End While
     End Sub

@@ -61,6 +61,17 @@ Public Module Browser
         Return form
     End Function
 
+    ''' <summary>Every site's /favicon.ico: a red square.</summary>
+    Private ReadOnly Icon As Byte() = RedSquare()
+
+    Private Function RedSquare() As Byte()
+        Using square As New Bitmap(16, 16), png As New IO.MemoryStream()
+            Graphics.FromImage(square).Clear(Color.Red)
+            square.Save(png, Imaging.ImageFormat.Png)
+            Return png.ToArray()
+        End Using
+    End Function
+
     Private Sub Serve(ByVal listener As TcpListener)
         Do
             Using client As TcpClient = listener.AcceptTcpClient(), stream As NetworkStream = client.GetStream()
@@ -71,9 +82,11 @@ Public Module Browser
                 Requests.Enqueue(asked.AbsoluteUri)
                 Dim body As String = "<html><head><title>" & asked.Host & asked.AbsolutePath & "</title></head><body>Served " & asked.PathAndQuery & "</body></html>"
                 Dim cookies As String = If(asked.AbsolutePath = "/cookies", "Set-Cookie: flavour=oat" & vbCrLf & "Set-Cookie: size=big" & vbCrLf, "")
+                Dim content As Byte() = If(asked.AbsolutePath = "/favicon.ico", Icon, Text.Encoding.UTF8.GetBytes(body))
                 Dim answer As Byte() = Text.Encoding.UTF8.GetBytes("HTTP/1.1 200 OK" & vbCrLf & "Content-Type: text/html" & vbCrLf & cookies &
-                    "Content-Length: " & body.Length & vbCrLf & "Connection: close" & vbCrLf & vbCrLf & body)
+                    "Content-Length: " & content.Length & vbCrLf & "Connection: close" & vbCrLf & vbCrLf)
                 stream.Write(answer, 0, answer.Length)
+                stream.Write(content, 0, content.Length)
             End Using
         Loop
     End Sub

@@ -21,10 +21,16 @@ Public Class PageTests
     <Fact>
     Public Sub GoButtonLoadsAnHttpPageThroughTheProxy()
         Dim w As Form1 = Window
+        UI(Sub()
+               w.PictureBox4.Image = Nothing
+               w.ImageList1.Images.AddRange(Enumerable.Range(0, w.TabControl1.TabCount).Select(Function(n) New Bitmap(16, 16)).ToArray())
+           End Sub)
         Visit("pages.test/go")
         Assert.Contains("http://pages.test/go", Requests)
         Assert.Equal("pages.test/go", UI(Function() w.TabControl1.SelectedTab.Text))
         Assert.Contains("Served /go", UI(Function() Current().Controls(0).Text))
+        ' The site icon reaches the tab's slot of the image list.
+        Assert.Equal(Color.Red.ToArgb(), UI(Function() CType(w.ImageList1.Images(w.TabControl1.SelectedIndex), Bitmap).GetPixel(8, 8).ToArgb()))
     End Sub
 
     <Fact>
@@ -46,13 +52,13 @@ Public Class PageTests
     End Sub
 
     <Theory>
-    <InlineData(1, "http://www.google.co.in/search?hl=en&q=owl&btnG=Google+Search&meta=")>
-    <InlineData(2, "http://search.yahoo.com/search?p=owl&fr=yfp-t-501&toggle=1&cop=mss&ei=UTF-8&fp_ip=IN&vc=")>
-    <InlineData(3, "http://www.bing.com/search?q=owl")>
-    <InlineData(4, "http://www.youtube.com/results?search_query=owl")>
-    <InlineData(5, "http://www.ask.com/web?q=owl")>
-    <InlineData(6, "http://en.wikipedia.org/wiki/owl")>
-    <InlineData(7, "http://download.cnet.com/1770-20_4-0.html?query=owl")>
+    <InlineData(1, "http://www.google.co.in/search?hl=en&q=owl%26co&btnG=Google+Search&meta=")>
+    <InlineData(2, "http://search.yahoo.com/search?p=owl%26co&fr=yfp-t-501&toggle=1&cop=mss&ei=UTF-8&fp_ip=IN&vc=")>
+    <InlineData(3, "http://www.bing.com/search?q=owl%26co")>
+    <InlineData(4, "http://www.youtube.com/results?search_query=owl%26co")>
+    <InlineData(5, "http://www.ask.com/web?q=owl%26co")>
+    <InlineData(6, "http://en.wikipedia.org/wiki/owl%26co")>
+    <InlineData(7, "http://download.cnet.com/1770-20_4-0.html?query=owl%26co")>
     Public Sub SearchGoesToTheChosenEngine(ByVal engine As Integer, ByVal address As String)
         Dim w As Form1 = Window
         Modal(Sub() w.SuggestedSitesToolStripMenuItem.PerformClick(), Function(choice As Dialog2)
@@ -63,7 +69,7 @@ Public Class PageTests
                                                                              Return True
                                                                          End Function)
         UI(Sub()
-               w.TextBox1.Text = "owl"
+               w.TextBox1.Text = "owl&co"
                Raise(w.TextBox1, "OnKeyDown", New KeyEventArgs(Keys.Enter))
            End Sub)
         Assert.Equal(address, UI(Function() Current().Url.AbsoluteUri))

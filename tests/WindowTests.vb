@@ -167,9 +167,12 @@ Public Class WindowTests
            End Sub)
         Assert.Equal({"pages.test/clicked  -  A-V6 Web Browser", "http://pages.test/clicked"}, UI(Function() {w.Text, w.ComboBox1.Text}))
         Dim asked As Integer = Requests.Count
-        UI(Sub() Raise(w.TabControl1, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 20, 10, 0)))
+        ' A press that follows others still reaches the site: none waits on an earlier press's connection.
+        For press As Integer = 1 To 3
+            UI(Sub() Raise(w.TabControl1, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 20, 10, 0)))
+        Next
         Assert.Equal("http://pages.test/favicon.ico", Requests.Last())
-        Assert.Equal(asked + 1, Requests.Count)
+        Assert.Equal(asked + 3, Requests.Count)
     End Sub
 
     <Fact>
