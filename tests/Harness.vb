@@ -65,8 +65,8 @@ Public Module Browser
     Private ReadOnly Icon As Byte() = RedSquare()
 
     Private Function RedSquare() As Byte()
-        Using square As New Bitmap(16, 16), png As New IO.MemoryStream()
-            Graphics.FromImage(square).Clear(Color.Red)
+        Using square As New Bitmap(16, 16), paint As Graphics = Graphics.FromImage(square), png As New IO.MemoryStream()
+            paint.Clear(Color.Red)
             square.Save(png, Imaging.ImageFormat.Png)
             Return png.ToArray()
         End Using
