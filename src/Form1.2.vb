@@ -400,8 +400,8 @@ Partial Public Class Form1
                 Dim fullurl As String = "http://" & uri.Host & "/favicon.ico"
                 Dim wreq As System.Net.WebRequest = System.Net.WebRequest.Create(fullurl)
                 Using wresp As System.Net.HttpWebResponse = wreq.GetResponse()
-                Dim respstream As System.IO.Stream = wresp.GetResponseStream()
-                img = Bitmap.FromStream(respstream)
+                    Dim respstream As System.IO.Stream = wresp.GetResponseStream()
+                    img = Bitmap.FromStream(respstream)
                 End Using
                 PictureBox4.Image = img
                 ' Uses the tab index as the image index, so the tab control's image list needs an
