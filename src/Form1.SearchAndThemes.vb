@@ -448,7 +448,7 @@ Partial Public Class Form1
 
     Private Sub ComboBox1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ComboBox1.KeyDown
         If e.KeyCode = Keys.Enter Then
-            websearch2576module35()
+            NavigateToAddress()
         End If
     End Sub
 

@@ -244,14 +244,14 @@ WebBrowser).ActiveXInstance
     End Sub
 
     ''' <summary>
-    ''' Puts the project page into the address box and hands it to the search routine.
+    ''' Puts the project page into the address box and hands it to NavigateToAddress.
     ''' </summary>
     Private Sub EvraVelSiteToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EvraVelSiteToolStripMenuItem1.Click
         ComboBox1.Text = "http://browser-home.example/a-v6-web-browser.html"
-        ' Processing pending messages lets the box show the new text before websearch2576module35
+        ' Processing pending messages lets the box show the new text before NavigateToAddress
         ' runs.
         Application.DoEvents()
-        websearch2576module35()
+        NavigateToAddress()
     End Sub
 
     Private Sub CheckForUpdatesToolStripMenuItem2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckForUpdatesToolStripMenuItem2.Click
@@ -320,7 +320,7 @@ WebBrowser).ActiveXInstance
         If ComboBox1.Text = "" Then
             Exit Sub
         Else
-            websearch2576module35()
+            NavigateToAddress()
         End If
 
     End Sub
@@ -346,7 +346,7 @@ WebBrowser).ActiveXInstance
 
 
     Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button6.Click
-        websearch2576module35()
+        NavigateToAddress()
     End Sub
 
     Private Sub addnewpgToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles addnewpgToolStripMenuItem.Click

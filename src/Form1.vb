@@ -253,7 +253,7 @@ Partial Public Class Form1
     Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
         CType(TabControl1.SelectedTab.Controls(0), WebBrowser).Stop()
     End Sub
-    Private Sub websearch2576module35()
+    Private Sub NavigateToAddress()
         ' A failed navigation is ignored, yet the text is still added to history and the
         ' drop-down. Repeated entries are appended again each time.
         Try
