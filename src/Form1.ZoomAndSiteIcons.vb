@@ -25,7 +25,7 @@ Partial Public Class Form1
 
 #Region "Zoom webpage"
 
-    Private int As Integer
+    Private tabCount As Integer
 
 
     ''' <summary>

@@ -89,8 +89,8 @@ Partial Public Class Form1
         ' Bounds are restored before the first tab is built, so the browser docks into the final
         ' window size.
         RestorePosition(Me, "A-V6WebBrowser")
-        ' This mirrors addnewtab but without SelectTab(int). It relies on the first added page
-        ' becoming the selected tab.
+        ' This mirrors addnewtab but without SelectTab(tabCount). It relies on the first added
+        ' page becoming the selected tab.
         Dim ss As New WebBrowser
         TabControl1.TabPages.Add("New Page")
         ss.Name = "A-V6 Web Browser"
@@ -100,10 +100,10 @@ Partial Public Class Form1
         TabControl1.SelectedTab.Controls.Add(ss)
         AddHandler ss.ProgressChanged, AddressOf Loading
         AddHandler ss.DocumentCompleted, AddressOf Done
-        ' int must stay equal to TabPages.Count, because addnewtab selects index int right after
-        ' adding a page. That index is the new page only while this holds, so removetab must
+        ' tabCount must stay equal to TabPages.Count, because addnewtab selects index tabCount right
+        ' after adding a page. That index is the new page only while this holds, so removetab must
         ' decrement it too.
-        int = int + 1
+        tabCount = tabCount + 1
         CType(TabControl1.SelectedTab.Controls(0), WebBrowser).ScriptErrorsSuppressed = True
         CType(TabControl1.SelectedTab.Controls(0), WebBrowser).Navigate(My.Settings.Homepage)
         CType(TabControl1.SelectedTab.Controls(0), WebBrowser).ScriptErrorsSuppressed = True
@@ -213,13 +213,13 @@ Partial Public Class Form1
     Private Sub addnewtab()
         Dim ss As New WebBrowser
         TabControl1.TabPages.Add("New Page")
-        TabControl1.SelectTab(int)
+        TabControl1.SelectTab(tabCount)
         ss.Name = "A-V6 Web Browser"
         ss.Dock = DockStyle.Fill
         TabControl1.SelectedTab.Controls.Add(ss)
         AddHandler ss.ProgressChanged, AddressOf Loading
         AddHandler ss.DocumentCompleted, AddressOf Done
-        int = int + 1
+        tabCount = tabCount + 1
         CType(TabControl1.SelectedTab.Controls(0), WebBrowser).ScriptErrorsSuppressed = True
     End Sub
     Private Sub removetab()
@@ -228,7 +228,7 @@ Partial Public Class Form1
         If TabControl1.TabPages.Count <> 1 Then
             TabControl1.TabPages.RemoveAt(TabControl1.SelectedIndex)
             TabControl1.SelectTab(TabControl1.TabPages.Count - 1)
-            int = int - 1
+            tabCount = tabCount - 1
         End If
     End Sub
     Private Sub AddTabToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
