@@ -63,17 +63,17 @@ WebBrowser).ActiveXInstance
         ' Only DNS host names get an icon. IP-address and other host types leave PictureBox4
         ' unchanged.
         If siteUri.HostNameType = UriHostNameType.Dns Then
-            Dim wr As Image
-            Dim carg = "http://" & siteUri.Host & "/favicon.ico"
-            Dim wrq As WebRequest = WebRequest.Create(carg)
+            Dim img As Image
+            Dim faviconLocation = "http://" & siteUri.Host & "/favicon.ico"
+            Dim wrq As WebRequest = WebRequest.Create(faviconLocation)
             Using rs As HttpWebResponse = wrq.GetResponse()
                 Dim strm As Stream = rs.GetResponseStream()
 
                 ' A response that is not a readable image makes FromStream throw, and nothing here
                 ' catches it.
-                wr = Image.FromStream(strm)
+                img = Image.FromStream(strm)
             End Using
-            PictureBox4.Image = wr
+            PictureBox4.Image = img
         End If
     End Sub
 
@@ -84,14 +84,14 @@ WebBrowser).ActiveXInstance
         Dim siteUri As New Uri(ComboBox1.Text)
         If siteUri.HostNameType = UriHostNameType.Dns Then
             Dim wrq As WebRequest
-            Dim str = "http://" & siteUri.Host & "/favicon.ico"
-            wrq = WebRequest.Create(str)
-            Dim wr As Image
+            Dim faviconLocation = "http://" & siteUri.Host & "/favicon.ico"
+            wrq = WebRequest.Create(faviconLocation)
+            Dim img As Image
             Using rs As HttpWebResponse = wrq.GetResponse()
                 Dim strm As Stream = rs.GetResponseStream()
-                wr = Image.FromStream(strm)
+                img = Image.FromStream(strm)
             End Using
-            PictureBox4.Image = wr
+            PictureBox4.Image = img
         End If
     End Sub
 
@@ -108,18 +108,18 @@ WebBrowser).ActiveXInstance
         ' Tab i and image slot i are paired by position. ImageList1 must already hold an image at
         ' index i, or the assignment below throws.
         While i <> TabControl1.TabCount
-            Dim wr As Image = Nothing
+            Dim img As Image = Nothing
             ' A tab with no loaded Url or no host, or a site with no readable icon, keeps its old
             ' icon, and the loop goes on to its title and to later tabs.
             Try
                 Dim siteUri As New Uri(DirectCast(TabControl1.TabPages(i).Controls(0), WebBrowser).Url.AbsoluteUri)
                 ' The icon is always requested over http from the site root, whatever scheme the
                 ' page itself uses.
-                Dim carg = "http://" & siteUri.Host & "/favicon.ico"
-                Dim wrq As WebRequest = WebRequest.Create(carg)
+                Dim faviconLocation = "http://" & siteUri.Host & "/favicon.ico"
+                Dim wrq As WebRequest = WebRequest.Create(faviconLocation)
                 Using rs As HttpWebResponse = wrq.GetResponse()
                     Dim strm As Stream = rs.GetResponseStream()
-                    wr = Image.FromStream(strm)
+                    img = Image.FromStream(strm)
                 End Using
             Catch ex As Exception
             End Try
@@ -135,7 +135,7 @@ WebBrowser).ActiveXInstance
             End If
 
 
-            If wr IsNot Nothing Then ImageList1.Images(i) = wr
+            If img IsNot Nothing Then ImageList1.Images(i) = img
             TabControl1.TabPages(i).ImageIndex = i
             i += 1
         End While

@@ -91,15 +91,15 @@ Partial Public Class Form1
         RestorePosition(Me, "A-V6WebBrowser")
         ' This mirrors addnewtab but without SelectTab(tabCount). It relies on the first added
         ' page becoming the selected tab.
-        Dim ss As New WebBrowser
+        Dim browser As New WebBrowser
         TabControl1.TabPages.Add("New Page")
-        ss.Name = "A-V6 Web Browser"
-        ss.Dock = DockStyle.Fill
+        browser.Name = "A-V6 Web Browser"
+        browser.Dock = DockStyle.Fill
         ' Every tab holds its WebBrowser as Controls(0). All handlers cast Controls(0) of the
         ' selected tab, so nothing may be added to a tab page before the browser.
-        TabControl1.SelectedTab.Controls.Add(ss)
-        AddHandler ss.ProgressChanged, AddressOf Loading
-        AddHandler ss.DocumentCompleted, AddressOf Done
+        TabControl1.SelectedTab.Controls.Add(browser)
+        AddHandler browser.ProgressChanged, AddressOf Loading
+        AddHandler browser.DocumentCompleted, AddressOf Done
         ' tabCount must stay equal to TabPages.Count, because addnewtab selects index tabCount right
         ' after adding a page. That index is the new page only while this holds, so removetab must
         ' decrement it too.
@@ -211,14 +211,14 @@ Partial Public Class Form1
         CType(TabControl1.SelectedTab.Controls(0), WebBrowser).Navigate(sender.text)
     End Sub
     Private Sub addnewtab()
-        Dim ss As New WebBrowser
+        Dim browser As New WebBrowser
         TabControl1.TabPages.Add("New Page")
         TabControl1.SelectTab(tabCount)
-        ss.Name = "A-V6 Web Browser"
-        ss.Dock = DockStyle.Fill
-        TabControl1.SelectedTab.Controls.Add(ss)
-        AddHandler ss.ProgressChanged, AddressOf Loading
-        AddHandler ss.DocumentCompleted, AddressOf Done
+        browser.Name = "A-V6 Web Browser"
+        browser.Dock = DockStyle.Fill
+        TabControl1.SelectedTab.Controls.Add(browser)
+        AddHandler browser.ProgressChanged, AddressOf Loading
+        AddHandler browser.DocumentCompleted, AddressOf Done
         tabCount = tabCount + 1
         CType(TabControl1.SelectedTab.Controls(0), WebBrowser).ScriptErrorsSuppressed = True
     End Sub
