@@ -327,22 +327,15 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub TabControl1_DrawItem(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DrawItemEventArgs) Handles TabControl1.DrawItem
         Dim g As Graphics = e.Graphics
-        Dim t As TabPage = TabControl1.TabPages(e.Index)
         Dim r As Rectangle = TabControl1.GetTabRect(e.Index)
-        Dim fillBrush As New SolidBrush(Color.Black)
         Dim textBrush As New SolidBrush(Color.Black)
         Dim RotatePoint As PointF
         Dim RotateAngle As Single = 90.0F
         Dim TextRect As RectangleF
 
-        Dim sf As New StringFormat
-        sf.Alignment = StringAlignment.Center
-        sf.LineAlignment = StringAlignment.Center
-
         ' Comparing with Nothing compares with zero, so this is true when the Selected flag is
         ' set. The inflate by 2 makes the selected tab 4 px wider and taller.
         If (e.State And DrawItemState.Selected) <> Nothing Then
-            fillBrush.Color = Color.Black
             textBrush.Color = Color.Black
             r.Inflate(2, 2)
         End If
@@ -376,15 +369,13 @@ Partial Public Class Form1
 
         strF.Alignment = StringAlignment.Center
         strF.LineAlignment = StringAlignment.Center
-        g.DrawString(TabControl1.TabPages(e.Index).Text, nf, fillBrush, TextRect, strF)
+        g.DrawString(TabControl1.TabPages(e.Index).Text, nf, textBrush, TextRect, strF)
         ' Clears the rotation so later drawing on this Graphics is not rotated.
         g.ResetTransform()
 
-        fillBrush.Dispose()
         textBrush.Dispose()
         nf.Dispose()
         strF.Dispose()
-        sf.Dispose()
     End Sub
 
     ''' <summary>
@@ -580,8 +571,7 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub ToolStripMenuItem2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem2.Click
         Try
-            Dim o As Object, v As Object
-            v = Nothing
+            Dim o As Object
             o = CType(TabControl1.SelectedTab.Controls(0), WebBrowser).ActiveXInstance
             o.ExecWB(Exec.OLECMDID_OPTICAL_ZOOM, ExecOpt.OLECMDEXECOPT_PROMPTUSER, 50, System.IntPtr.Zero)
         Catch ex As Exception
@@ -596,8 +586,7 @@ Partial Public Class Form1
     End Sub
     Private Sub ToolStripMenuItem3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem3.Click
         Try
-            Dim o As Object, v As Object
-            v = Nothing
+            Dim o As Object
             o = CType(TabControl1.SelectedTab.Controls(0), WebBrowser).ActiveXInstance
             ' Same as above with 100 percent.
             o.ExecWB(Exec.OLECMDID_OPTICAL_ZOOM, ExecOpt.OLECMDEXECOPT_PROMPTUSER, 100, System.IntPtr.Zero)

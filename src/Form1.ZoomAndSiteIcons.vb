@@ -34,7 +34,6 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub ToolStripMenuItem4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem4.Click
         Try
-            Dim ol As Object = Nothing
             Dim org As Object = DirectCast(TabControl1.SelectedTab.Controls(0),  _
 WebBrowser).ActiveXInstance
 
@@ -151,7 +150,6 @@ WebBrowser).ActiveXInstance
 
     Private Sub ToolStripMenuItem7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem7.Click
         Try
-            Dim ol As Object = Nothing
             Dim org As Object = DirectCast(TabControl1.SelectedTab.Controls(0),  _
 WebBrowser).ActiveXInstance
 
@@ -173,7 +171,6 @@ WebBrowser).ActiveXInstance
 
     Private Sub ToolStripMenuItem6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem6.Click
         Try
-            Dim ol As Object = Nothing
             Dim org As Object = DirectCast(TabControl1.SelectedTab.Controls(0),  _
 WebBrowser).ActiveXInstance
 
@@ -195,7 +192,6 @@ WebBrowser).ActiveXInstance
 
     Private Sub ToolStripMenuItem5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem5.Click
         Try
-            Dim ol As Object = Nothing
             Dim org As Object = DirectCast(TabControl1.SelectedTab.Controls(0),  _
 WebBrowser).ActiveXInstance
 
@@ -287,8 +283,7 @@ WebBrowser).ActiveXInstance
     Private Sub TabControl1_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles TabControl1.MouseClick
         Me.Text = DirectCast(TabControl1.SelectedTab.Controls(0), WebBrowser).DocumentTitle & "  -  A-V6 Web Browser"
         thisurl = DirectCast(TabControl1.SelectedTab.Controls(0), WebBrowser).Url.ToString
-        Dim selectedurl = DirectCast(TabControl1.SelectedTab.Controls(0), WebBrowser).Url.ToString
-        ComboBox1.Text = selectedurl
+        ComboBox1.Text = DirectCast(TabControl1.SelectedTab.Controls(0), WebBrowser).Url.ToString
     End Sub
 
     Private Sub ClToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
