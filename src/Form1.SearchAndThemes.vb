@@ -39,9 +39,7 @@ Partial Public Class Form1
         End Try
 
         Try
-            ' Comparing the Boolean with "False" converts between the two types, so this is True
-            ' exactly when the file is missing.
-            If My.Computer.FileSystem.FileExists(path2 & "0rbb0sreng1die.dll") = "False" Then
+            If Not My.Computer.FileSystem.FileExists(path2 & "0rbb0sreng1die.dll") Then
                 Dialog2.RadioButton1.Checked = False
             End If
         Catch ex As Exception
@@ -57,7 +55,7 @@ Partial Public Class Form1
         End Try
 
         Try
-            If My.Computer.FileSystem.FileExists(path2 & "0rbb0sreng2die.dll") = "False" Then
+            If Not My.Computer.FileSystem.FileExists(path2 & "0rbb0sreng2die.dll") Then
                 Dialog2.RadioButton2.Checked = False
             End If
         Catch ex As Exception
@@ -75,7 +73,7 @@ Partial Public Class Form1
 
 
         Try
-            If My.Computer.FileSystem.FileExists(path2 & "0rbb0sreng3die.dll") = "False" Then
+            If Not My.Computer.FileSystem.FileExists(path2 & "0rbb0sreng3die.dll") Then
                 Dialog2.RadioButton3.Checked = False
             End If
         Catch ex As Exception
@@ -91,7 +89,7 @@ Partial Public Class Form1
         End Try
 
         Try
-            If My.Computer.FileSystem.FileExists(path2 & "0rbb0sreng4die.dll") = "False" Then
+            If Not My.Computer.FileSystem.FileExists(path2 & "0rbb0sreng4die.dll") Then
                 Dialog2.RadioButton4.Checked = False
             End If
         Catch ex As Exception
@@ -107,7 +105,7 @@ Partial Public Class Form1
         End Try
 
         Try
-            If My.Computer.FileSystem.FileExists(path2 & "0rbb0sreng5die.dll") = "False" Then
+            If Not My.Computer.FileSystem.FileExists(path2 & "0rbb0sreng5die.dll") Then
                 Dialog2.RadioButton5.Checked = False
             End If
         Catch ex As Exception
@@ -123,7 +121,7 @@ Partial Public Class Form1
         End Try
 
         Try
-            If My.Computer.FileSystem.FileExists(path2 & "0rbb0sreng6die.dll") = "False" Then
+            If Not My.Computer.FileSystem.FileExists(path2 & "0rbb0sreng6die.dll") Then
                 Dialog2.RadioButton6.Checked = False
             End If
         Catch ex As Exception
@@ -139,7 +137,7 @@ Partial Public Class Form1
         End Try
 
         Try
-            If My.Computer.FileSystem.FileExists(path2 & "0rbb0sreng7die.dll") = "False" Then
+            If Not My.Computer.FileSystem.FileExists(path2 & "0rbb0sreng7die.dll") Then
                 Dialog2.RadioButton7.Checked = False
             End If
         Catch ex As Exception
@@ -182,7 +180,7 @@ Partial Public Class Form1
         End Try
 
         Try
-            If My.Computer.FileSystem.FileExists(path & "0chk0dump1die.dll") = "False" Then
+            If Not My.Computer.FileSystem.FileExists(path & "0chk0dump1die.dll") Then
                 Dialog2.CheckBox1.Checked = False
             End If
         Catch ex As Exception
