@@ -154,7 +154,7 @@ Partial Class Form1
         Me.PrintToolStripMenuItem1 = New ToolStripMenuItem("Print...")
         Me.PrintPreviewToolStripMenuItem1 = New ToolStripMenuItem("Print Preview...")
         Me.PageSetupToolStripMenuItem1 = New ToolStripMenuItem("Page Setup...")
-        ' Declared by the form, used by no job.
+        ' Declared by the form, used by no handler.
         Me.AlmeriaSoftSiteToolStripMenuItem1 = New ToolStripMenuItem()
         Me.ToolStripMenuItem1 = New ToolStripMenuItem()
         Me.ToolStripMenuItem8 = New ToolStripMenuItem()
